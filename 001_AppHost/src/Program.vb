@@ -5,6 +5,23 @@ Imports System.Drawing.Text
 Imports csLib.Windows
 
 Public Class Program
+    ''' <summary>
+    ''' Shows the full-screen splash while the main window is created, then runs the main window.
+    ''' </summary>
+    <STAThread>
+    Public Shared Sub Main()
+        Dim splashImage As Bitmap = CreateFullScreenSplashImage(My.Resources.logo, Color.White, Color.White)
+        Dim splash As New Form With {.FormBorderStyle = FormBorderStyle.None, .StartPosition = FormStartPosition.Manual, .Bounds = Screen.PrimaryScreen.Bounds, .BackgroundImage = splashImage, .ShowInTaskbar = False}
+        splash.Show()
+        splash.Refresh()
+        Dim mainForm As New frmMain()
+        AddHandler mainForm.Shown, Sub()
+                                       splash.Close()
+                                       splashImage.Dispose()
+                                   End Sub
+        Application.Run(mainForm)
+    End Sub
+
     Public Shared Function CreateFullScreenSplashImage(ByVal img As Bitmap, ByVal backColor As Color, ByVal foreColor As Color) As Bitmap
         Dim font As New Font(AppearanceObject.DefaultFont.OriginalFontName, 10)
         Dim copyRightStr As String = My.Application.Info.Copyright
