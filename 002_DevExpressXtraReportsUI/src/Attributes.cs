@@ -14,18 +14,14 @@ namespace DevExpress.XtraReports {
         public XRDisplayNameAttribute(string name) : base(name) { }
     }
 
+    /// <summary>Names the designer of a control for the report designer, which is not part of this library.</summary>
     public class XRDesignerAttribute : Attribute {
-        public XRDesignerAttribute(string designerTypeName) { DesignerTypeName = designerTypeName; }
-        public string DesignerTypeName { get; private set; }
+        public XRDesignerAttribute(string designerTypeName) { }
     }
 
+    /// <summary>Places a control in the report designer's toolbox, which is not part of this library.</summary>
     public class XRToolboxSubcategoryAttribute : Attribute {
-        public XRToolboxSubcategoryAttribute(int subcategory, int position) {
-            Subcategory = subcategory;
-            Position = position;
-        }
-        public int Subcategory { get; private set; }
-        public int Position { get; private set; }
+        public XRToolboxSubcategoryAttribute(int subcategory, int position) { }
     }
 
     /// <summary>Marks a script property with the event that the script belongs to.</summary>

@@ -10,13 +10,10 @@ namespace DevExpress.XtraReports.UI {
     /// an EventScript attribute, which overrides inherit.
     /// </summary>
     public class XRControlEvents {
-        protected readonly XRControl control;
         string textChanged = string.Empty;
         protected string htmlItemCreated = string.Empty;
 
-        public XRControlEvents(XRControl control) {
-            this.control = control;
-        }
+        public XRControlEvents(XRControl control) { }
         [EventScript(typeof(XRControl), "TextChanged"), DefaultValue("")]
         public virtual string OnTextChanged { get { return textChanged; } set { textChanged = value; } }
         [EventScript(typeof(XRControl), "HtmlItemCreated"), DefaultValue("")]

@@ -1,6 +1,6 @@
 // Stand-ins for the shared library's design-time attributes, serialization attributes, boolean
 // converter and assembly-name constants (DevExpress, DevExpress.Utils and the namespaces below
-// it): plain attributes that keep what they are given, for the designer and serializers.
+// it): plain markers for the designer and serializers, which are not part of this project.
 using System;
 using System.ComponentModel;
 
@@ -22,33 +22,27 @@ namespace DevExpress {
 
 namespace DevExpress.Utils {
     public class DXHelpExcludeAttribute : Attribute {
-        public DXHelpExcludeAttribute(bool exclude) { Exclude = exclude; }
-        public bool Exclude { get; private set; }
+        public DXHelpExcludeAttribute(bool exclude) { }
     }
 
     public class ToolboxTabNameAttribute : Attribute {
-        public ToolboxTabNameAttribute(string tabName) { TabName = tabName; }
-        public string TabName { get; private set; }
+        public ToolboxTabNameAttribute(string tabName) { }
     }
 
     public class DefaultBindablePropertyAttribute : Attribute {
-        public DefaultBindablePropertyAttribute(string name) { Name = name; }
-        public string Name { get; private set; }
+        public DefaultBindablePropertyAttribute(string name) { }
     }
 
     public class ToolboxBitmap24Attribute : Attribute {
-        public ToolboxBitmap24Attribute(string imageName) { ImageName = imageName; }
-        public string ImageName { get; private set; }
+        public ToolboxBitmap24Attribute(string imageName) { }
     }
 
     public class ToolboxBitmap32Attribute : Attribute {
-        public ToolboxBitmap32Attribute(string imageName) { ImageName = imageName; }
-        public string ImageName { get; private set; }
+        public ToolboxBitmap32Attribute(string imageName) { }
     }
 
     public class ToolboxSvgImageAttribute : Attribute {
-        public ToolboxSvgImageAttribute(string imageName) { ImageName = imageName; }
-        public string ImageName { get; private set; }
+        public ToolboxSvgImageAttribute(string imageName) { }
     }
 }
 
@@ -56,9 +50,8 @@ namespace DevExpress.Utils.Serializing {
     public enum XtraSerializationVisibility { Hidden, Visible, Content }
 
     public class XtraSerializablePropertyAttribute : Attribute {
-        public XtraSerializablePropertyAttribute() : this(XtraSerializationVisibility.Visible) { }
-        public XtraSerializablePropertyAttribute(XtraSerializationVisibility visibility) { Visibility = visibility; }
-        public XtraSerializationVisibility Visibility { get; private set; }
+        public XtraSerializablePropertyAttribute() { }
+        public XtraSerializablePropertyAttribute(XtraSerializationVisibility visibility) { }
     }
 }
 

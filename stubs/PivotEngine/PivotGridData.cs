@@ -23,7 +23,7 @@ namespace DevExpress.XtraPivotGrid.Data {
         public object GetCellValue(int columnIndex, int rowIndex) { return cells[columnIndex, rowIndex]; }
         public void SetCellValue(int columnIndex, int rowIndex, object value) { cells[columnIndex, rowIndex] = value; }
         public PivotGridCellItem GetCellItem(int columnIndex, int rowIndex) {
-            return new PivotGridCellItem(columnIndex, rowIndex, GetCellValue(columnIndex, rowIndex));
+            return new PivotGridCellItem(GetCellValue(columnIndex, rowIndex));
         }
         /// <summary>Adds a column or row field value that spans the indexes from min to max.</summary>
         public PivotFieldValueItem AddFieldValue(bool isColumn, int minIndex, int maxIndex, object value) {
@@ -53,13 +53,7 @@ namespace DevExpress.XtraPivotGrid.Data {
     }
 
     public class PivotGridCellItem {
-        internal PivotGridCellItem(int columnIndex, int rowIndex, object value) {
-            ColumnIndex = columnIndex;
-            RowIndex = rowIndex;
-            Value = value;
-        }
-        public int ColumnIndex { get; private set; }
-        public int RowIndex { get; private set; }
+        internal PivotGridCellItem(object value) { Value = value; }
         public object Value { get; private set; }
     }
 }
