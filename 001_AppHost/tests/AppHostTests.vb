@@ -36,7 +36,10 @@ Public Class AppHostTests
             Assert.Equal(Screen.PrimaryScreen.Bounds.Size, splash.Size)
             Assert.Equal(Green.ToArgb(), splash.GetPixel(3, 3).ToArgb())
             Assert.Equal(Green.ToArgb(), splash.GetPixel(w - 3, h - 3).ToArgb())
-            Assert.Equal(Color.Blue.ToArgb(), splash.GetPixel(w \ 2, 100).ToArgb())
+            Assert.Equal(Green.ToArgb(), splash.GetPixel(3, 79).ToArgb())
+            Assert.Equal(Color.Blue.ToArgb(), splash.GetPixel(3, 80).ToArgb())
+            Assert.Equal(Green.ToArgb(), splash.GetPixel(3, h - 80).ToArgb())
+            Assert.Equal(Color.Blue.ToArgb(), splash.GetPixel(3, h - 81).ToArgb())
             Assert.Equal(Color.Red.ToArgb(), splash.GetPixel(w \ 2, h \ 2).ToArgb())
             Assert.Equal(Color.Blue.ToArgb(), splash.GetPixel(w \ 2 + 25, h \ 2).ToArgb())
             Dim copyrightPixels As Integer = 0
