@@ -14,6 +14,7 @@ Public Class Program
         Dim splash As New Form With {.FormBorderStyle = FormBorderStyle.None, .StartPosition = FormStartPosition.Manual, .Bounds = Screen.PrimaryScreen.Bounds, .BackgroundImage = splashImage, .ShowInTaskbar = False}
         splash.Show()
         splash.Refresh()
+        Application.DoEvents()
         Dim mainForm As New frmMain()
         AddHandler mainForm.Shown, Sub()
                                        splash.Close()
