@@ -8,6 +8,9 @@ using DevExpress.XtraReports.UI;
 using DevExpress.XtraReports.UI.PivotGrid;
 using Xunit;
 
+// Under Mono, test classes that load assemblies in parallel now and then fail to load xunit.assert or crash the test host.
+[assembly: CollectionBehavior(DisableTestParallelization = true)]
+
 public class PivotGridTests {
     class Member : IQueryMemberProvider, ICustomSortHelper { }
 
