@@ -46,7 +46,7 @@ Public Class Program
             End Using
             If csLib.Utils.IsUAT() Then
                 ' The tiled pattern is drawn after the solid bands, so it lies over them.
-                Using brush As New TextureBrush(SkinInfo.UatIcon.ToBitmap(), WrapMode.Tile)
+                Using uatBitmap As Bitmap = SkinInfo.UatIcon.ToBitmap(), brush As New TextureBrush(uatBitmap, WrapMode.Tile)
                     graphics.FillRectangle(brush, 0, 0, screenBounds.Width, 80)
                     graphics.FillRectangle(brush, 0, (screenBounds.Height - 80), screenBounds.Width, 80)
                 End Using
@@ -62,6 +62,7 @@ Public Class Program
             End Using
         Finally
             graphics.Dispose()
+            font.Dispose()
         End Try
         ' The caller owns the returned bitmap and must dispose it.
         Return result
