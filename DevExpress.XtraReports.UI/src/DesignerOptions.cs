@@ -22,9 +22,9 @@ namespace DevExpress.XtraReports.UI {
         /// not be persisted.
         /// </summary>
         internal bool ShouldSerialize() {
-            return this.showDesignerHints != true
-                || this.showExportWarnings != true
-                || this.showPrintingWarnings != true;
+            return !this.showDesignerHints
+                || !this.showExportWarnings
+                || !this.showPrintingWarnings;
         }
         [XtraSerializableProperty]
         [SRCategory(ReportStringId.CatDesign)]
